@@ -39,11 +39,15 @@ Module MainALTATOR
     ''' en paramètre sans retour spécifique
     ''' </summary>
     ''' <param name="instruction">L'instruction à exécuter</param>
-    Public Sub SQLNonQuery(ByVal instruction As String)
+    ''' <param name="values">Les valeurs des paramètres ? de l'instruction, dans l'ordre</param>
+    Public Sub SQLNonQuery(ByVal instruction As String, ByVal ParamArray values() As Object)
         Try
             Dim dbConnection As New System.Data.OleDb.OleDbConnection(connectionString)
             Dim dbCommand As New System.Data.OleDb.OleDbCommand(instruction)
 
+            For Each value In values
+                dbCommand.Parameters.AddWithValue("?", value)
+            Next
             dbCommand.Connection = dbConnection
             dbConnection.Open()
 
@@ -182,7 +186,7 @@ Module MainALTATOR
     ''' <param name="email">L'adresse email</param>
     ''' <param name="City">L'identifiant de la ville</param>
     Public Sub UpdateMember(ByVal ident As Integer, ByVal name As String, ByVal surname As String, ByVal dateOfBirth As String, ByVal telephone As String, ByVal email As String, ByVal City As String)
-
+        SQLNonQuery("UPDATE Adherent SET nomAdh=?, prenomAdh=?, dateNaissAdh=?, telAdh=?, mailAdh=?, codeVille=? WHERE numAdh=?", name, surname, dateOfBirth, telephone, email, City, ident)
     End Sub
 
     ''' <summary>
@@ -209,6 +213,9 @@ Module MainALTATOR
     Public Sub DeleteMember(ByVal ident As Integer)
         ' The ident is an Integer, so it is concatenated without quotes or escaping.
         SQLNonQuery("DELETE FROM Adherent WHERE numAdh=" & ident)
+        ' The numbers above the deleted one move down, so that they keep following the rows of
+        ' winMember's grid.
+        SQLNonQuery("UPDATE Adherent SET numAdh=numAdh-1 WHERE numAdh>?", ident)
     End Sub
 #End Region
 

@@ -166,6 +166,20 @@ Public Class winMember
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         If Checktbx() Then
 
+            MainALTATOR.UpdateMember(IsSelectedMember, tbxName.Text, tbxSurname.Text, tbxDateOfBirth.Text, tbxTelephone.Text, tbxMail.Text, tbxCity.Text)
+
+            btnModify.Show()
+            btnOK.Hide()
+
+            btnNewMember.Enabled = True
+            btnDeleteMember.Enabled = True
+            btnCancel.Enabled = True
+            dgvMembers.Enabled = True
+
+            ClearAlltbx()
+
+            Updatedgv()
+
         End If
     End Sub
 

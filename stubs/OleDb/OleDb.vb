@@ -61,8 +61,15 @@ Namespace System.Data.OleDb
             text = commandText
         End Sub
 
+        Public ReadOnly Property Parameters As New OleDbParameterCollection
+
         Private Function ToSqlite() As SqliteCommand
-            Return New SqliteCommand(text, Connection.Sqlite)
+            Dim command As New SqliteCommand(text, Connection.Sqlite)
+            ' The ? parameters are positional: the values are bound in the order they were added.
+            For Each value In Parameters.Values
+                command.Parameters.Add(New SqliteParameter() With {.Value = value})
+            Next
+            Return command
         End Function
 
         Public Function ExecuteReader() As OleDbDataReader
@@ -76,6 +83,14 @@ Namespace System.Data.OleDb
         Public Function ExecuteScalar() As Object
             Return Run(Function() ToSqlite().ExecuteScalar())
         End Function
+    End Class
+
+    Public Class OleDbParameterCollection
+        Friend ReadOnly Values As New List(Of Object)
+
+        Public Sub AddWithValue(ByVal parameterName As String, ByVal value As Object)
+            Values.Add(value)
+        End Sub
     End Class
 
     Public Class OleDbDataReader
