@@ -2,7 +2,6 @@
 ' here. It holds only the members that ALTATOR calls and hands the SQL on to SQLite through
 ' Mono.Data.Sqlite, on the file named by the connection string's Data source. A missing database
 ' file and every SQLite error reach the caller as an OleDbException.
-Imports Mono.Data.Sqlite
 
 Namespace System.Data.OleDb
 
