@@ -21,9 +21,8 @@ Module MainALTATOR
             dbCommand.Connection = dbConnection
             dbConnection.Open()
 
-            ' The connection is left open because the reader still needs it to read its rows;
-            ' closing it here would make the returned reader unusable.
-            dbReader = dbCommand.ExecuteReader()
+            ' The connection stays open while the reader reads its rows, and closes with the reader.
+            dbReader = dbCommand.ExecuteReader(CommandBehavior.CloseConnection)
 
             Return dbReader
         Catch dbException As System.Data.OleDb.OleDbException
@@ -41,8 +40,8 @@ Module MainALTATOR
     ''' <param name="instruction">L'instruction à exécuter</param>
     ''' <param name="values">Les valeurs des paramètres ? de l'instruction, dans l'ordre</param>
     Public Sub SQLNonQuery(ByVal instruction As String, ByVal ParamArray values() As Object)
+        Dim dbConnection As New System.Data.OleDb.OleDbConnection(connectionString)
         Try
-            Dim dbConnection As New System.Data.OleDb.OleDbConnection(connectionString)
             Dim dbCommand As New System.Data.OleDb.OleDbCommand(instruction)
 
             For Each value In values
@@ -52,15 +51,16 @@ Module MainALTATOR
             dbConnection.Open()
 
             dbCommand.ExecuteNonQuery()
-            dbConnection.Close()
         Catch dbException As System.Data.OleDb.OleDbException
             MsgBox("Erreur lors de l'exécution de l'instruction SQL")
+        Finally
+            dbConnection.Close()
         End Try
     End Sub
 
     Public Function SQLScalarQuery(ByVal instruction As String) As Integer
+        Dim dbConnection As New System.Data.OleDb.OleDbConnection(connectionString)
         Try
-            Dim dbConnection As New System.Data.OleDb.OleDbConnection(connectionString)
             Dim dbCommand As New System.Data.OleDb.OleDbCommand(instruction)
             Dim result As Integer = 0
 
@@ -76,6 +76,8 @@ Module MainALTATOR
             MsgBox("Erreur lors de l'exécution de l'instruction SQL")
             ' A failed query returns 0, which CheckActivity reads as "no such activity".
             Return 0
+        Finally
+            dbConnection.Close()
         End Try
     End Function
 

@@ -15,6 +15,7 @@ Public Class ActivityScreenTests
         Sql("INSERT INTO Activite VALUES('nat', 'Natation'), ('ten', 'Tennis')")
 
         Assert.Equal("Natation / Tennis", Rows(OpenActivities().dgvActivities))
+        Assert.Equal(0, OpenConnections())
     End Sub
 
     <Fact>

@@ -39,6 +39,14 @@ Public MustInherit Class ScreenTest
         Return CType(Main.ActiveMdiChild, T)
     End Function
 
+    ''' <summary>
+    ''' Counts the files that this process holds open on the test's database.
+    ''' </summary>
+    Protected Function OpenConnections() As Integer
+        Dim list = Process.Start(New ProcessStartInfo("ls", "-l /proc/" & Process.GetCurrentProcess().Id & "/fd") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return list.StandardOutput.ReadToEnd().Split(CChar(vbLf)).Count(Function(line) line.EndsWith(IO.Path.Combine(folder, "clubSportif.accdb")))
+    End Function
+
     Protected Shared Function Rows(ByVal grid As DataGridView) As String
         Return String.Join(" / ", grid.Rows.Cast(Of DataGridViewRow).Select(Function(row) CStr(row.Cells(0).Value)))
     End Function

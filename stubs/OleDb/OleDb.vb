@@ -3,6 +3,18 @@
 ' Mono.Data.Sqlite, on the file named by the connection string's Data source. A missing database
 ' file and every SQLite error reach the caller as an OleDbException.
 
+Namespace System.Data
+
+    ''' <summary>
+    ''' The framework's System.Data holds its own System.Data.OleDb, so the program can't reference it:
+    ''' this is the one value of its CommandBehavior that the program passes.
+    ''' </summary>
+    Public Enum CommandBehavior
+        CloseConnection = 32
+    End Enum
+
+End Namespace
+
 Namespace System.Data.OleDb
 
     Public Class OleDbException
@@ -71,16 +83,23 @@ Namespace System.Data.OleDb
             Return command
         End Function
 
-        Public Function ExecuteReader() As OleDbDataReader
-            Return New OleDbDataReader(Run(Function() ToSqlite().ExecuteReader()))
+        ' The value is the framework's own: with CloseConnection, SQLite closes the connection with the
+        ' reader.
+        Public Function ExecuteReader(ByVal behavior As CommandBehavior) As OleDbDataReader
+            Return New OleDbDataReader(Run(Function() ToSqlite().ExecuteReader(CInt(behavior))))
         End Function
 
+        ' SQLite can't close a connection while a command of it is still undisposed.
         Public Function ExecuteNonQuery() As Integer
-            Return Run(Function() ToSqlite().ExecuteNonQuery())
+            Using command = ToSqlite()
+                Return Run(Function() command.ExecuteNonQuery())
+            End Using
         End Function
 
         Public Function ExecuteScalar() As Object
-            Return Run(Function() ToSqlite().ExecuteScalar())
+            Using command = ToSqlite()
+                Return Run(Function() command.ExecuteScalar())
+            End Using
         End Function
     End Class
 
