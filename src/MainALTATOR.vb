@@ -103,12 +103,11 @@ Module MainALTATOR
     ''' <returns>L'identifiant à 3 lettres du nom</returns>
     Public Function GetActivityIdent(ByVal name As String) As String
         ' Lowercasing first makes the code case-insensitive: Natation and NATATION both give nat.
-        name = name.ToLower()
+        ' A shorter name is padded with spaces to three characters: Yo gives "yo ".
+        name = name.ToLower().PadRight(3)
         ' The starting letters are placeholders; the loop always overwrites all three.
         Dim ident() As Char = {"A"c, "B"c, "C"c}
         For i = 0 To 2
-            ' A name shorter than three characters raises IndexOutOfRangeException, which is not
-            ' caught here.
             ident(i) = name(i)
         Next
         ident.ToString()

@@ -23,9 +23,10 @@ Public Class ActivityScreenTests
         Dim screen = OpenActivities()
 
         Add(screen, "Natation")
+        Add(screen, "Yo")
 
-        Assert.Equal("nat|Natation", Sql("SELECT codeActivite, nomActivite FROM Activite"))
-        Assert.Equal("Natation", Rows(screen.dgvActivities))
+        Assert.Equal("nat|Natation / yo |Yo", Sql("SELECT codeActivite, nomActivite FROM Activite"))
+        Assert.Equal("Natation / Yo", Rows(screen.dgvActivities))
         Assert.Empty(Messages)
     End Sub
 
