@@ -109,7 +109,7 @@ Partial Class winActivity
         Me.Name = "winActivity"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.Text = "Adhérents"
+        Me.Text = "Activités"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.dgvActivities, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
