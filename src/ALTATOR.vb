@@ -35,7 +35,7 @@ Public Class ALTATOR
         winMember.Show()
     End Sub
 
-    Private Sub btnActivity_Click_1(sender As System.Object, e As System.EventArgs) Handles btnActivity.Click
+    Private Sub btnActivity_Click(sender As System.Object, e As System.EventArgs) Handles btnActivity.Click
         'fermer toutes les autres fenêtres
         ClearAllWin()
         winActivity.MdiParent = Me

@@ -4,7 +4,7 @@ Public Class winMember
     ''' <summary>
     ''' -1 means no member is selected; Modify and Delete check for it before acting.
     ''' </summary>
-    Private IsSelectedMember As Integer = -1
+    Private SelectedMember As Integer = -1
 
     Private Sub Updatedgv()
 
@@ -36,7 +36,7 @@ Public Class winMember
         End While
 
         Enabletbx(False)
-        IsSelectedMember = -1
+        SelectedMember = -1
 
         DBvalue.Close()
 
@@ -59,19 +59,19 @@ Public Class winMember
 
         Getvalue.Close()
 
-        IsSelectedMember = ident
+        SelectedMember = ident
         Enabletbx(False)
 
     End Sub
 
-    Private Sub Enabletbx(ByVal position As Boolean)
+    Private Sub Enabletbx(ByVal enable As Boolean)
 
-        tbxName.Enabled = position
-        tbxSurname.Enabled = position
-        tbxTelephone.Enabled = position
-        tbxMail.Enabled = position
-        tbxDateOfBirth.Enabled = position
-        tbxCity.Enabled = position
+        tbxName.Enabled = enable
+        tbxSurname.Enabled = enable
+        tbxTelephone.Enabled = enable
+        tbxMail.Enabled = enable
+        tbxDateOfBirth.Enabled = enable
+        tbxCity.Enabled = enable
 
     End Sub
 
@@ -134,7 +134,7 @@ Public Class winMember
 
     End Sub
 
-    Private Sub dgvMembers_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvMembers.CellClick
+    Private Sub dgvMembers_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvMembers.CellClick
         If dgvMembers.CurrentCell.Value <> Nothing Then
             ' The clicked row's zero-based index is passed as the member number, so grid order
             ' must follow numAdh.
@@ -146,7 +146,7 @@ Public Class winMember
 
     Private Sub btnModify_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnModify.Click
 
-        If IsSelectedMember <> -1 Then
+        If SelectedMember <> -1 Then
             Enabletbx(True)
             btnModify.Hide()
             btnOK.Show()
@@ -166,7 +166,7 @@ Public Class winMember
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         If Checktbx() Then
 
-            MainALTATOR.UpdateMember(IsSelectedMember, tbxName.Text, tbxSurname.Text, tbxDateOfBirth.Text, tbxTelephone.Text, tbxMail.Text, tbxCity.Text)
+            MainALTATOR.UpdateMember(SelectedMember, tbxName.Text, tbxSurname.Text, tbxDateOfBirth.Text, tbxTelephone.Text, tbxMail.Text, tbxCity.Text)
 
             btnModify.Show()
             btnOK.Hide()
@@ -185,8 +185,8 @@ Public Class winMember
 
     Private Sub btnDeleteMember_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDeleteMember.Click
 
-        If IsSelectedMember <> -1 Then
-            DeleteMember(IsSelectedMember)
+        If SelectedMember <> -1 Then
+            DeleteMember(SelectedMember)
             Updatedgv()
         Else
             MsgBox("Suppression impossible: aucun adhérent sélectionné")
