@@ -16,15 +16,12 @@ Module MainALTATOR
         Try
             Dim dbConnection As New System.Data.OleDb.OleDbConnection(connectionString)
             Dim dbCommand As New System.Data.OleDb.OleDbCommand(query)
-            Dim dbReader As System.Data.OleDb.OleDbDataReader
 
             dbCommand.Connection = dbConnection
             dbConnection.Open()
 
             ' The connection stays open while the reader reads its rows, and closes with the reader.
-            dbReader = dbCommand.ExecuteReader(CommandBehavior.CloseConnection)
-
-            Return dbReader
+            Return dbCommand.ExecuteReader(CommandBehavior.CloseConnection)
         Catch dbException As System.Data.OleDb.OleDbException
             MsgBox("Erreur lors de l'exécution de la requête SQL")
             ' Only OleDbException is caught. Callers get Nothing after the message, so they must
@@ -62,16 +59,13 @@ Module MainALTATOR
         Dim dbConnection As New System.Data.OleDb.OleDbConnection(connectionString)
         Try
             Dim dbCommand As New System.Data.OleDb.OleDbCommand(instruction)
-            Dim result As Integer = 0
 
             dbCommand.Connection = dbConnection
             dbConnection.Open()
 
             ' ExecuteScalar keeps only the first column of the first row. CInt of an empty result
             ' gives 0.
-            result = CInt(dbCommand.ExecuteScalar())
-
-            Return result
+            Return CInt(dbCommand.ExecuteScalar())
         Catch dbException As System.Data.OleDb.OleDbException
             MsgBox("Erreur lors de l'exécution de l'instruction SQL")
             ' A failed query returns 0, which CheckActivity reads as "no such activity".
@@ -110,7 +104,6 @@ Module MainALTATOR
         For i = 0 To 2
             ident(i) = name(i)
         Next
-        ident.ToString()
         Return ident
     End Function
 

@@ -27,7 +27,7 @@ Public Class winMember
         While Not i > MemberCount
 
             dgvMembers.RowCount = i
-            dgvMembers(0, i - 1).Value = CType(DBvalue.Item(0).ToString, String) + " " + CType(DBvalue.Item(1).ToString, String)
+            dgvMembers(0, i - 1).Value = DBvalue.Item(0).ToString + " " + DBvalue.Item(1).ToString
 
             i = i + 1
 
